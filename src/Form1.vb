@@ -47,7 +47,7 @@ Public Class Form1
         SubKey = My.Computer.Registry.CurrentUser.OpenSubKey(y).GetSubKeyNames()
         bret = False
         For Each verS As String In SubKey
-            If (verS = "Access") Then
+            If StrComp(verS, "Access", CompareMethod.Text) = 0 Then
                 bret = True
             End If
         Next

@@ -61,4 +61,53 @@ Public Class Form1Tests
             Assert.Equal("https://www.dradetec.com", link.Links(0).LinkData)
         End Using
     End Sub
+    ' Lays, in place of any that an earlier test laid, the keys that an installed Office leaves under
+    ' HKCU\Software\Microsoft\Office; Mono keeps them under HOME, which the README's test command makes new.
+    Private Shared Sub LayOffice(ParamArray keys() As String)
+        Assert.StartsWith(IO.Path.GetTempPath(), Environment.GetEnvironmentVariable("HOME"))
+        Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\Office", False)
+        For Each key In keys
+            Registry.CurrentUser.CreateSubKey("Software\Microsoft\Office\" & key).Close()
+        Next
+    End Sub
+
+    Private Const TrustedLocations = "Software\Microsoft\Office\16.0\Access\Security\Trusted Locations\"
+
+    <Fact>
+    Public Sub RunRegistersTheFolderOnYesOnlyAndOnlyOnce()
+        LayOffice("16.0\Access\Security\Trusted Locations")
+        Dim folder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\dradetec_Product\"
+        Dim question = "確認: 下記のフォルダを信頼できる場所に設定してもよろしいですか？" & vbCrLf & vbCrLf & folder
+        Using form As New AccessTrust.Form1()
+            form.Show()
+            DirectCast(Find(form, "A2016"), RadioButton).Checked = True
+            Assert.Equal({question}, Answer(Find(form, "cmdRun"), DialogResult.No))
+            Assert.Null(Registry.CurrentUser.OpenSubKey(TrustedLocations & "ibs"))
+
+            Assert.Equal({question, "完了: 信頼できる場所の設定が成功しました。" & vbCrLf & vbCrLf & folder},
+                         Answer(Find(form, "cmdRun"), DialogResult.Yes))
+            Using ibs = Registry.CurrentUser.OpenSubKey(TrustedLocations & "ibs")
+                Assert.Equal(folder, ibs.GetValue("Path"))
+                Assert.Equal(RegistryValueKind.ExpandString, ibs.GetValueKind("Path"))
+                Assert.Equal(1, ibs.GetValue("AllowSubfolders"))
+                Assert.Equal(RegistryValueKind.DWord, ibs.GetValueKind("AllowSubfolders"))
+            End Using
+
+            Assert.Equal({"中止: 既に登録されています。"}, Answer(Find(form, "cmdRun")))
+        End Using
+    End Sub
+
+    ' With no Office key at all, OpenSubKey's Nothing ends in E001, which shows Mono's message for it.
+    <Theory>
+    <InlineData("15.0\Access\Security\Trusted Locations", "指定されたバージョンのofficeはインストールされていません。")>
+    <InlineData("16.0\Word", "指定されたAccessのバージョンはインストールされていません。")>
+    <InlineData(Nothing, "Object reference not set to an instance of an object")>
+    Public Sub RunStopsWithoutTheChosenOfficeOrAccess(key As String, message As String)
+        If key Is Nothing Then LayOffice() Else LayOffice(key)
+        Using form As New AccessTrust.Form1()
+            form.Show()
+            DirectCast(Find(form, "A2016"), RadioButton).Checked = True
+            Assert.Equal({"中止: " & message}, Answer(Find(form, "cmdRun")))
+        End Using
+    End Sub
 End Class
