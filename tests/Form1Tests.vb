@@ -61,6 +61,7 @@ Public Class Form1Tests
             Assert.Equal("https://www.dradetec.com", link.Links(0).LinkData)
         End Using
     End Sub
+
     ' Lays, in place of any that an earlier test laid, the keys that an installed Office leaves under
     ' HKCU\Software\Microsoft\Office; Mono keeps them under HOME, which the README's test command makes new.
     Private Shared Sub LayOffice(ParamArray keys() As String)
