@@ -56,7 +56,7 @@ Public Class Form1
             Exit Sub
         End If
         'キー登録の済みの確認
-        SubKey = My.Computer.Registry.CurrentUser.OpenSubKey(z).GetSubKeyNames()
+        SubKey = If(My.Computer.Registry.CurrentUser.OpenSubKey(z)?.GetSubKeyNames(), New String() {})
         bret = False
         For Each verS As String In SubKey
             ' The "ibs" subkey is this tool's trusted-location entry; if it exists, nothing is

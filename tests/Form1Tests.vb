@@ -67,6 +67,8 @@ Public Class Form1Tests
     Private Shared Sub LayOffice(ParamArray keys() As String)
         Assert.StartsWith(IO.Path.GetTempPath(), Environment.GetEnvironmentVariable("HOME"))
         Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\Office", False)
+        ' Mono remembers each key it opened, by folder, even once deleted: forget them, so Form1 opens only what is laid.
+        DirectCast(GetType(Registry).Assembly.GetType("Microsoft.Win32.KeyHandler").GetField("dir_to_handler", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Collections.Hashtable).Clear()
         For Each key In keys
             Registry.CurrentUser.CreateSubKey("Software\Microsoft\Office\" & key).Close()
         Next
@@ -74,9 +76,12 @@ Public Class Form1Tests
 
     Private Const TrustedLocations = "Software\Microsoft\Office\16.0\Access\Security\Trusted Locations\"
 
-    <Fact>
-    Public Sub RunRegistersTheFolderOnYesOnlyAndOnlyOnce()
-        LayOffice("16.0\Access\Security\Trusted Locations")
+    ' Where Access has no Trusted Locations key yet, Run creates it with ibs.
+    <Theory>
+    <InlineData("16.0\Access\Security\Trusted Locations")>
+    <InlineData("16.0\Access")>
+    Public Sub RunRegistersTheFolderOnYesOnlyAndOnlyOnce(key As String)
+        LayOffice(key)
         Dim folder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\dradetec_Product\"
         Dim question = "確認: 下記のフォルダを信頼できる場所に設定してもよろしいですか？" & vbCrLf & vbCrLf & folder
         Using form As New AccessTrust.Form1()
