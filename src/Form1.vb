@@ -19,7 +19,7 @@ Public Class Form1
         On Error GoTo E001
         Dim aVer As String
         ' In VB.NET all three variables here are String.
-        Dim x, y, z As String
+        Dim OfficeKeyName, VerKeyName, TrustKeyName As String
         Dim bret As Boolean
         Dim MyDockeyName As String
 
@@ -28,11 +28,11 @@ Public Class Form1
         If A2013.Checked Then aVer = "15.0"
         If A2016.Checked Then aVer = "16.0"
         'オフィスのバージョンの存在を確認
-        x = "Software\Microsoft\Office\"
-        y = "Software\Microsoft\Office\" & aVer & "\"
+        OfficeKeyName = "Software\Microsoft\Office\"
+        VerKeyName = "Software\Microsoft\Office\" & aVer & "\"
         ' With 16.0 this is Software\Microsoft\Office\16.0\Access\Security\Trusted Locations\.
-        z = "Software\Microsoft\Office\" & aVer & "\Access\Security\Trusted Locations\"
-        Dim SubKey As String() = My.Computer.Registry.CurrentUser.OpenSubKey(x).GetSubKeyNames()
+        TrustKeyName = "Software\Microsoft\Office\" & aVer & "\Access\Security\Trusted Locations\"
+        Dim SubKey As String() = My.Computer.Registry.CurrentUser.OpenSubKey(OfficeKeyName).GetSubKeyNames()
         bret = False
         For Each verS As String In SubKey
             If (verS = aVer) Then
@@ -44,7 +44,7 @@ Public Class Form1
             Exit Sub
         End If
         'Accessの存在を確認
-        SubKey = My.Computer.Registry.CurrentUser.OpenSubKey(y).GetSubKeyNames()
+        SubKey = My.Computer.Registry.CurrentUser.OpenSubKey(VerKeyName).GetSubKeyNames()
         bret = False
         For Each verS As String In SubKey
             If StrComp(verS, "Access", CompareMethod.Text) = 0 Then
@@ -56,7 +56,7 @@ Public Class Form1
             Exit Sub
         End If
         'キー登録の済みの確認
-        SubKey = If(My.Computer.Registry.CurrentUser.OpenSubKey(z)?.GetSubKeyNames(), New String() {})
+        SubKey = If(My.Computer.Registry.CurrentUser.OpenSubKey(TrustKeyName)?.GetSubKeyNames(), New String() {})
         bret = False
         For Each verS As String In SubKey
             ' The "ibs" subkey is this tool's trusted-location entry; if it exists, nothing is
@@ -75,13 +75,13 @@ Public Class Form1
         'レジストリーの生成
         Dim regSubKey2 As RegistryKey
         ' CreateSubKey opens the key for writing, creating it if absent.
-        regSubKey2 = My.Computer.Registry.CurrentUser.CreateSubKey(z & "ibs\")
+        regSubKey2 = My.Computer.Registry.CurrentUser.CreateSubKey(TrustKeyName & "ibs\")
         'キー既存ならその値を返し、キーがなければ作成し、値を設定
         regSubKey2.SetValue("Path", MyDockeyName, RegistryValueKind.ExpandString)
         regSubKey2.Close()
 
         Dim regSubKey3 As RegistryKey
-        regSubKey3 = My.Computer.Registry.CurrentUser.CreateSubKey(z & "ibs\")
+        regSubKey3 = My.Computer.Registry.CurrentUser.CreateSubKey(TrustKeyName & "ibs\")
         'キー既存ならその値を返し、キーがなければ作成し、値を設定
         regSubKey3.SetValue("AllowSubfolders", 1, RegistryValueKind.DWord)
         regSubKey3.Close()
