@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Public Class Form1
 
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles A2010.CheckedChanged
+    Private Sub A2010_CheckedChanged(sender As Object, e As EventArgs) Handles A2010.CheckedChanged
 
     End Sub
 
