@@ -6,10 +6,8 @@ Public Class Form1
     End Sub
 
     Private Sub cmdQuit_Click(sender As Object, e As EventArgs) Handles cmdQuit.Click
-        Dim mret As Integer
-        mret = MsgBox("終了してもよろしいですか？", vbQuestion + vbYesNo, "確認")
         ' Only the Yes button closes the application.
-        If mret = vbNo Then Exit Sub
+        If MsgBox("終了してもよろしいですか？", vbQuestion + vbYesNo, "確認") = vbNo Then Exit Sub
         Application.Exit()
     End Sub
 
